@@ -1,0 +1,59 @@
+Option Strict Off
+Option Explicit On
+
+Imports xcProperty
+Imports Microsoft.VisualBasic
+Imports Autodesk.AutoCAD
+Public Class ImportsDwg
+	'导出AUTO CAD图形
+    '定义线段结构
+    Private Structure sLine
+        Public shapeIndex As String
+        Public starPoint As PointF
+        Public endPoint As PointF
+    End Structure
+    '定义矩形结构
+    Private Structure sRect
+        Public shapeIndex As String
+        Public leftPoint As PointF
+        Public RightPoint As PointF
+    End Structure
+    Dim acCad As Autodesk.AutoCAD.Interop.AcadApplication
+    Dim acDoc As Autodesk.AutoCAD.Interop.AcadDocument
+    Private OK_OK As Boolean = False '初始化参数
+    ''' <summary>
+    ''' ArrayList is untyped, so items are stored boxed and must be cast back to sLine or sRect on
+    ''' reading.
+    ''' </summary>
+    Private lineList As New ArrayList
+    Private rectList As New ArrayList
+    Private localP As New PointF
+
+    Sub New()
+        '连接AUTOCAD
+        Try
+            ' The attach succeeds only if AutoCAD is already running. Otherwise OK_OK stays False.
+            acCad = GetObject(, "AutoCAD.Application.17")
+            acDoc = acCad.ActiveDocument
+            OK_OK = True
+        Catch
+            '提示
+            MsgBox("导出图形,请先运行Auto CAD!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "系统提示")
+            OK_OK = False
+        End Try
+
+    End Sub
+	
+	Public ReadOnly Property hasRun() As Boolean 
+        Get 
+                 Return OK_OK
+        End Get
+    End Property
+    Public ReadOnly Property getObjs() As String
+        Get
+            Dim oRectObj As Autodesk.AutoCAD.Interop.AcadRectangle
+            Dim oLineObj As Autodesk.AutoCAD.Interop.AcadLine
+        End Get 
+    End Property
+
+End Class
