@@ -53,6 +53,29 @@ Public Class ImportsDwg
         Get
             Dim oRectObj As Autodesk.AutoCAD.Interop.AcadRectangle
             Dim oLineObj As Autodesk.AutoCAD.Interop.AcadLine
+            Dim objs As String = ""
+            lineList.Clear()
+            rectList.Clear()
+            For Each acObj As Object In acDoc.ModelSpace
+                If TypeOf acObj Is Autodesk.AutoCAD.Interop.AcadLine Then
+                    oLineObj = acObj
+                    Dim nLine As New sLine
+                    nLine.shapeIndex = oLineObj.Handle
+                    nLine.starPoint = New PointF(oLineObj.StartPoint(0), oLineObj.StartPoint(1))
+                    nLine.endPoint = New PointF(oLineObj.EndPoint(0), oLineObj.EndPoint(1))
+                    lineList.Add(nLine)
+                    objs &= "直线 " & nLine.shapeIndex & ": (" & nLine.starPoint.X & ", " & nLine.starPoint.Y & ") - (" & nLine.endPoint.X & ", " & nLine.endPoint.Y & ")" & vbCrLf
+                ElseIf TypeOf acObj Is Autodesk.AutoCAD.Interop.AcadRectangle Then
+                    oRectObj = acObj
+                    Dim nRect As New sRect
+                    nRect.shapeIndex = oRectObj.Handle
+                    nRect.leftPoint = New PointF(oRectObj.LeftPoint(0), oRectObj.LeftPoint(1))
+                    nRect.RightPoint = New PointF(oRectObj.RightPoint(0), oRectObj.RightPoint(1))
+                    rectList.Add(nRect)
+                    objs &= "矩形 " & nRect.shapeIndex & ": (" & nRect.leftPoint.X & ", " & nRect.leftPoint.Y & ") - (" & nRect.RightPoint.X & ", " & nRect.RightPoint.Y & ")" & vbCrLf
+                End If
+            Next
+            Return objs
         End Get 
     End Property
 
