@@ -64,7 +64,7 @@ Public Class ImportsDwg
                     nLine.starPoint = New PointF(oLineObj.StartPoint(0), oLineObj.StartPoint(1))
                     nLine.endPoint = New PointF(oLineObj.EndPoint(0), oLineObj.EndPoint(1))
                     lineList.Add(nLine)
-                    objs &= "直线 " & nLine.shapeIndex & ": (" & nLine.starPoint.X & ", " & nLine.starPoint.Y & ") - (" & nLine.endPoint.X & ", " & nLine.endPoint.Y & ")" & vbCrLf
+                    objs &= shapeText("直线", nLine.shapeIndex, nLine.starPoint, nLine.endPoint)
                 ElseIf TypeOf acObj Is Autodesk.AutoCAD.Interop.AcadRectangle Then
                     oRectObj = acObj
                     Dim nRect As New sRect
@@ -72,11 +72,15 @@ Public Class ImportsDwg
                     nRect.leftPoint = New PointF(oRectObj.LeftPoint(0), oRectObj.LeftPoint(1))
                     nRect.RightPoint = New PointF(oRectObj.RightPoint(0), oRectObj.RightPoint(1))
                     rectList.Add(nRect)
-                    objs &= "矩形 " & nRect.shapeIndex & ": (" & nRect.leftPoint.X & ", " & nRect.leftPoint.Y & ") - (" & nRect.RightPoint.X & ", " & nRect.RightPoint.Y & ")" & vbCrLf
+                    objs &= shapeText("矩形", nRect.shapeIndex, nRect.leftPoint, nRect.RightPoint)
                 End If
             Next
             Return objs
         End Get 
     End Property
+    '一个图形一行:种类,句柄和两个点
+    Private Function shapeText(ByVal kind As String, ByVal shapeIndex As String, ByVal p1 As PointF, ByVal p2 As PointF) As String
+        Return kind & " " & shapeIndex & ": (" & p1.X & ", " & p1.Y & ") - (" & p2.X & ", " & p2.Y & ")" & vbCrLf
+    End Function
 
 End Class

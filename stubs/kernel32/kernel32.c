@@ -69,24 +69,24 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
                              char *buffer, int size, const char *file)
 {
     char *text = file ? read_file(file) : NULL, *line, copy[4096], *value;
-    char found[4096];
-    int inside = 0, header, count;
-    snprintf(found, sizeof found, "%s", def ? def : "");
+    const char *found = def ? def : "";
+    int inside = 0, header, count = 0;
     for (line = text; line && *line;) {
         line = next_line(line, copy, sizeof copy);
         if (is_section(copy, &header, section)) inside = 1;
         else if (header) inside = 0;
         else if (inside && is_key(copy, key, &value)) {
-            snprintf(found, sizeof found, "%s", value);
+            found = value;
             break;
         }
     }
+    if (size > 0) {
+        count = (int)strlen(found);
+        if (count > size - 1) count = size - 1;
+        memcpy(buffer, found, count);
+        buffer[count] = '\0';
+    }
     free(text);
-    if (size <= 0) return 0;
-    count = (int)strlen(found);
-    if (count > size - 1) count = size - 1;
-    memcpy(buffer, found, count);
-    buffer[count] = '\0';
     return count;
 }
 
