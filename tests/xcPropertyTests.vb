@@ -6,6 +6,7 @@ Public Class xcPropertyTests
         Dim pre As New xcProperty.xcProperty
         Assert.AreEqual({"铝材", "v1"}, {pre.maIndex, pre.Ver})
         Assert.AreEqual({85.4, 49.6, 1.4, 70000.0}, {pre.maFa, pre.maT, pre.maBh, pre.maE})
+        Assert.IsNotNull(GetType(xcPropertySorter).Assembly.GetType("xcProperty.My.MySettings").GetProperty("Default").GetValue(Nothing), "My.Settings")
 
         pre.maIndex = "钢材"
         pre.xcImage = New Byte() {1, 2}
