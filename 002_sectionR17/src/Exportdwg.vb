@@ -8,7 +8,7 @@ Public Class Exportdwg
     '导出AUTO CAD图形
     Dim acCad As Autodesk.AutoCAD.Interop.AcadApplication
     Dim acDoc As Autodesk.AutoCAD.Interop.AcadDocument
-    Private OK_OK As Boolean = False '初始化参数
+    Private m_hasRun As Boolean = False '初始化参数
     Private acXc As New xcProperty.xcProperty
     Sub New()
         '连接AUTOCAD
@@ -17,11 +17,11 @@ Public Class Exportdwg
             ' If none is running, it throws and the Catch runs.
             acCad = GetObject(, "AutoCAD.Application.17")
             acDoc = acCad.ActiveDocument
-            OK_OK = True
+            m_hasRun = True
         Catch
             '提示
             MsgBox("导出图形,请先运行Auto CAD!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "系统提示")
-            OK_OK = False
+            m_hasRun = False
         End Try
     End Sub
 
@@ -31,7 +31,7 @@ Public Class Exportdwg
     ''' </summary>
     Public ReadOnly Property hasRun() As Boolean
         Get
-            Return OK_OK
+            Return m_hasRun
         End Get
 
 

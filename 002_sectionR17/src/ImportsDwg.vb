@@ -20,7 +20,7 @@ Public Class ImportsDwg
     End Structure
     Dim acCad As Autodesk.AutoCAD.Interop.AcadApplication
     Dim acDoc As Autodesk.AutoCAD.Interop.AcadDocument
-    Private OK_OK As Boolean = False '初始化参数
+    Private m_hasRun As Boolean = False '初始化参数
     ''' <summary>
     ''' ArrayList is untyped, so items are stored boxed and must be cast back to sLine or sRect on
     ''' reading.
@@ -32,21 +32,21 @@ Public Class ImportsDwg
     Sub New()
         '连接AUTOCAD
         Try
-            ' The attach succeeds only if AutoCAD is already running. Otherwise OK_OK stays False.
+            ' The attach succeeds only if AutoCAD is already running. Otherwise m_hasRun stays False.
             acCad = GetObject(, "AutoCAD.Application.17")
             acDoc = acCad.ActiveDocument
-            OK_OK = True
+            m_hasRun = True
         Catch
             '提示
             MsgBox("导出图形,请先运行Auto CAD!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "系统提示")
-            OK_OK = False
+            m_hasRun = False
         End Try
 
     End Sub
 	
 	Public ReadOnly Property hasRun() As Boolean 
         Get 
-                 Return OK_OK
+                 Return m_hasRun
         End Get
     End Property
     Public ReadOnly Property getObjs() As String

@@ -8,7 +8,7 @@ Public Class showInfo
     '连接到AUTO CAD
     Dim acCad As Autodesk.AutoCAD.Interop.AcadApplication
     Dim acDoc As Autodesk.AutoCAD.Interop.AcadDocument
-    Private OK_OK As Boolean = False '初始化参数
+    Private m_hasRun As Boolean = False '初始化参数
     Private acXc As New xcProperty.xcProperty
     Private acID As String
     Sub New(ByVal ID As String)
@@ -19,11 +19,11 @@ Public Class showInfo
             acID = ID
             acCad = GetObject(, "AutoCAD.Application.17")
             acDoc = acCad.ActiveDocument
-            OK_OK = True
+            m_hasRun = True
         Catch
             '提示
             MsgBox("计算截面特性,请先运行Auto CAD!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "系统提示")
-            OK_OK = False
+            m_hasRun = False
         End Try
     End Sub
 
