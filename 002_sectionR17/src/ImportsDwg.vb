@@ -9,7 +9,7 @@ Public Class ImportsDwg
     '定义线段结构
     Private Structure sLine
         Public shapeIndex As String
-        Public starPoint As PointF
+        Public startPoint As PointF
         Public endPoint As PointF
     End Structure
     '定义矩形结构
@@ -61,10 +61,10 @@ Public Class ImportsDwg
                     oLineObj = acObj
                     Dim nLine As New sLine
                     nLine.shapeIndex = oLineObj.Handle
-                    nLine.starPoint = New PointF(oLineObj.StartPoint(0), oLineObj.StartPoint(1))
+                    nLine.startPoint = New PointF(oLineObj.StartPoint(0), oLineObj.StartPoint(1))
                     nLine.endPoint = New PointF(oLineObj.EndPoint(0), oLineObj.EndPoint(1))
                     lineList.Add(nLine)
-                    objs &= shapeText("直线", nLine.shapeIndex, nLine.starPoint, nLine.endPoint)
+                    objs &= shapeText("直线", nLine.shapeIndex, nLine.startPoint, nLine.endPoint)
                 ElseIf TypeOf acObj Is Autodesk.AutoCAD.Interop.AcadRectangle Then
                     oRectObj = acObj
                     Dim nRect As New sRect
