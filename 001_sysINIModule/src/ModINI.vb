@@ -43,7 +43,7 @@ Public Class ModINI
         ' The API ends the value with a null, so cutting before the first null gives the text,
         ' e.g. "abc" finds the null at 4 and returns Left(Buffer, 3).
         Return Left(Buffer, _
-            InStr(Buffer, Chr(0)) - 1)
+            InStr(Buffer, vbNullChar) - 1)
     End Function
     ''' <summary>
     ''' Writes the string value in the selected entry of selected section of ini file
